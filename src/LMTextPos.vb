@@ -45,7 +45,9 @@ Public Class LMTextPos
 		' Each cell uses an image pair in grid reading order (TL, TC, TR, CL, CC, CR, BL, BC, BR),
 		' with the unselected image at the even index and the selected one at the next odd index.
 		' For example, top right uses 4 and 5 although its code is 6. The list must hold at least
-		' 18 images.
+		' 18 images. The list hands out a new copy on each read, so the copies replaced here are
+		' disposed at the end.
+		Dim oldImages = {pbTL.Image, pbTC.Image, pbTR.Image, pbCL.Image, pbCC.Image, pbCR.Image, pbBL.Image, pbBC.Image, pbBR.Image}
 		If m_position = POS_TOP_LEFT Then
 			pbTL.Image = ImageListPosition.Images(1)
 		Else
@@ -99,6 +101,10 @@ Public Class LMTextPos
         Else
             pbBR.Image = ImageListPosition.Images(16)
         End If
+
+        For Each oldImage In oldImages
+            If oldImage IsNot Nothing Then oldImage.Dispose()
+        Next
     End Sub
 
     Public Property Position As Integer

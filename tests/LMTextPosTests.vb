@@ -54,10 +54,13 @@ Public Class LMTextPosTests
         Dim pos = Host()
         Dim raised = 0
         AddHandler pos.PositionChanged, Sub() raised += 1
+        Dim shownBefore = Cell(pos, "pbTL").Image
         Click(pos, "pbTR")
         Assert.Equal(6, pos.Position)
         Assert.Equal({"pbTR"}, SelectedCells(pos))
         Assert.Equal(1, raised)
+        ' The redraw disposes the image copy that it replaces.
+        Assert.Throws(Of ArgumentException)(Function() shownBefore.Width)
     End Sub
 
     <Fact>
