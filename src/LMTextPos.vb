@@ -13,7 +13,7 @@ Public Class LMTextPos
 	Private Const POS_CENTER_LEFT = 1
 	Private Const POS_BOTTOM_LEFT = 7
 	Private Const POS_BOTTOM_CENTER = 4
-	Private Const POS_BOTTOM_RIGTH = 8
+	Private Const POS_BOTTOM_RIGHT = 8
 
     ''' <summary>
     ''' This starts at 0, so the centre cell shows as selected until Position is set or a cell is
@@ -96,7 +96,7 @@ Public Class LMTextPos
             pbBC.Image = ImageListPosition.Images(14)
         End If
 
-        If m_position = POS_BOTTOM_RIGTH Then
+        If m_position = POS_BOTTOM_RIGHT Then
             pbBR.Image = ImageListPosition.Images(17)
         Else
             pbBR.Image = ImageListPosition.Images(16)
@@ -187,7 +187,7 @@ Public Class LMTextPos
 
     'User clicked Position
     Private Sub pbBR_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pbBR.Click
-        m_position = POS_BOTTOM_RIGTH
+        m_position = POS_BOTTOM_RIGHT
         ResetAll()
         RaiseEvent PositionChanged()
     End Sub
