@@ -1,11 +1,11 @@
 Public Class LMTextPos
 	'=========================================================================================================================
 	'CONSTANT 
-	Private Const POS_TOP_LEFT = 5
 	''' <summary>
 	''' The codes do not follow grid order: centre is 0 and the corners are 5 to 8. Position reads
 	''' and writes these codes.
 	''' </summary>
+	Private Const POS_TOP_LEFT = 5
 	Private Const POS_TOP_CENTER = 2
 	Private Const POS_TOP_RIGHT = 6
 	Private Const POS_CENTER_RIGHT = 3
