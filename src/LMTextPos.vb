@@ -38,7 +38,7 @@ Public Class LMTextPos
 
     '******************************************************************
 	'NAME: ResetAll
-	'ROLE: Get default ButtonImage For the clicked Button
+	'ROLE: Shows each cell's image for the current Position.
 	'*****************************************************************
 	Private Sub ResetAll()
 
